@@ -1,12 +1,19 @@
-/* Stand-in for a serial adapter's modem lines: a library preloaded with LD_PRELOAD so that Mono's
-   SerialPort.Open, which sets DTR and RTS, works on the gauge stand-in's pseudo-terminal. Only
-   where the real ioctl fails with ENOTTY does it answer the modem-line requests itself, from one
-   remembered set of lines. Build: gcc -shared -fPIC -o modemlines.so modemlines.c -ldl */
+/* Stand-in for what a serial adapter does and a pseudo-terminal doesn't: a library preloaded with
+   LD_PRELOAD so that Mono's SerialPort works on the gauge stand-in's pty.
+   - Modem lines: Mono's Open sets DTR and RTS. Only where the real ioctl fails with ENOTTY does
+     it answer the modem-line requests itself, from one remembered set of lines.
+   - Sent bytes: an adapter sends what is written at once, where a pty keeps it queued until the
+     other side reads it; so on a pty the output queue is not discarded, and a discard right after
+     a write (Form1 sends "z", then discards) does not take back what was sent.
+   Build: gcc -shared -fPIC -o modemlines.so modemlines.c -ldl */
 #define _GNU_SOURCE
 #include <dlfcn.h>
 #include <errno.h>
 #include <stdarg.h>
+#include <string.h>
 #include <sys/ioctl.h>
+#include <termios.h>
+#include <unistd.h>
 
 static int lines;
 
@@ -29,4 +36,19 @@ int ioctl(int fd, unsigned long request, ...)
     case TIOCMBIC: lines &= ~*(int *)arg; return 0;
     }
     return result;
+}
+
+int tcflush(int fd, int queue)
+{
+    static int (*real_tcflush)(int, int);
+    const char *name = ttyname(fd);
+    if (!real_tcflush)
+        real_tcflush = (int (*)(int, int))dlsym(RTLD_NEXT, "tcflush");
+    if (name && strncmp(name, "/dev/pts/", 9) == 0) {
+        if (queue == TCOFLUSH)
+            return 0;
+        if (queue == TCIOFLUSH)
+            queue = TCIFLUSH;
+    }
+    return real_tcflush(fd, queue);
 }
