@@ -446,7 +446,7 @@ Public Class Form1
         tosave(conta) = spessore
         If conta = 1000 Then
             MsgBox("you have reched the maximum element number", MsgBoxStyle.Exclamation)
-            conta = 1000
+            conta = 999
         End If
     End Sub
 

@@ -9,12 +9,12 @@ Public Class LinkTests
         Return Gauge.Pump(Function() form.ToolStripStatusLabel2.Text = "Connected to HE_FM on  " & gauge.Device)
     End Function
 
-    Private Shared Function Shows(ByVal form As Form1, ByVal text As String) As Boolean
+    Friend Shared Function Shows(ByVal form As Form1, ByVal text As String) As Boolean
         Return Gauge.Pump(Function() form.RichTextBox1.Text = text)
     End Function
 
     ''' <summary>Starts the form with the gauge sending packet, and waits until it is connected.</summary>
-    Private Shared Function Started(ByVal gauge As Gauge, ByVal packet As String) As Form1
+    Friend Shared Function Started(ByVal gauge As Gauge, ByVal packet As String) As Form1
         gauge.Send(packet)
         Dim form As New Form1()
         form.Show()
