@@ -36,14 +36,15 @@ Public Class LinkTests
     Public Sub NoGaugeAsksUntilOneIsPluggedIn()
         Dim dialogs As Integer
         Dim plugged As Gauge = Nothing
-        Using form As New Form1(), answers As IDisposable = Gauge.OnDialog("Connection", Sub(dialog)
-                                                                                            dialogs += 1
-                                                                                            If dialogs = 2 Then
-                                                                                                plugged = New Gauge()
-                                                                                                plugged.Send("header1 1234 567")
-                                                                                            End If
-                                                                                            Gauge.Click(dialog, "OK")
-                                                                                        End Sub)
+        Dim answer As Action(Of Form) = Sub(dialog)
+                                            dialogs += 1
+                                            If dialogs = 2 Then
+                                                plugged = New Gauge()
+                                                plugged.Send("header1 1234 567")
+                                            End If
+                                            Gauge.Click(dialog, "OK")
+                                        End Sub
+        Using form As New Form1(), answers As IDisposable = Gauge.OnDialog("Connection", answer)
             form.Show()
             Assert.True(Gauge.Pump(Function() plugged IsNot Nothing))
             Assert.True(Connected(form, plugged))
@@ -134,11 +135,12 @@ Public Class LinkTests
     <Fact>
     Public Sub UnpluggedGaugeIsAskedFor()
         Dim plugged As Gauge = Nothing
-        Using gauge As New Gauge(), form As Form1 = Started(gauge, "header1 1234 567"), answers As IDisposable = Gauge.OnDialog("Connection", Sub(dialog)
-                                                                                                                                                     plugged = New Gauge()
-                                                                                                                                                     plugged.Send("header2 2000 100")
-                                                                                                                                                     Gauge.Click(dialog, "OK")
-                                                                                                                                                 End Sub)
+        Dim answer As Action(Of Form) = Sub(dialog)
+                                            plugged = New Gauge()
+                                            plugged.Send("header2 2000 100")
+                                            Gauge.Click(dialog, "OK")
+                                        End Sub
+        Using gauge As New Gauge(), form As Form1 = Started(gauge, "header1 1234 567"), answers As IDisposable = Gauge.OnDialog("Connection", answer)
             gauge.Dispose()
             Assert.True(Gauge.Pump(Function() plugged IsNot Nothing))
             Assert.True(Shows(form, "Thickness= 20.0    ( 1.0)"))

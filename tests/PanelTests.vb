@@ -17,10 +17,11 @@ Public Class PanelTests
     ''' <summary>Clicks Save, answers the save dialog with a new file, and gives its lines.</summary>
     Private Shared Function Saved(ByVal form As Form1) As String()
         Dim saveFile As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".txt")
-        Using answers As IDisposable = Gauge.OnDialog("Save As", Sub(dialog)
-                                                                     dialog.Controls.OfType(Of ComboBox)().First(Function(box) box.DropDownStyle = ComboBoxStyle.DropDown).Text = saveFile
-                                                                     Gauge.Click(dialog, "Save")
-                                                                 End Sub)
+        Dim answer As Action(Of Form) = Sub(dialog)
+                                            dialog.Controls.OfType(Of ComboBox)().First(Function(box) box.DropDownStyle = ComboBoxStyle.DropDown).Text = saveFile
+                                            Gauge.Click(dialog, "Save")
+                                        End Sub
+        Using answers As IDisposable = Gauge.OnDialog("Save As", answer)
             form.Savebutton.PerformClick()
         End Using
         Dim lines() As String = File.ReadAllLines(saveFile)
@@ -100,10 +101,11 @@ Public Class PanelTests
     <Fact>
     Public Sub StoreWarnsFromItsThousandthReading()
         Dim warnings As Integer
-        Using gauge As New Gauge(), form As Form1 = ShowingReading(gauge), answers As IDisposable = Gauge.OnDialog("SoftGage", Sub(dialog)
-                                                                                                                                  warnings += 1
-                                                                                                                                  Gauge.Click(dialog, "OK")
-                                                                                                                              End Sub)
+        Dim answer As Action(Of Form) = Sub(dialog)
+                                            warnings += 1
+                                            Gauge.Click(dialog, "OK")
+                                        End Sub
+        Using gauge As New Gauge(), form As Form1 = ShowingReading(gauge), answers As IDisposable = Gauge.OnDialog("SoftGage", answer)
             For stored As Integer = 1 To 999
                 form.storebutton.PerformClick()
             Next
