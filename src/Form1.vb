@@ -39,10 +39,10 @@ Public Class Form1
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Stop the tick first so it cannot use the port while it closes.
         Timer1.Enabled = False
-        SerialPort1.WriteLine("z")
-        SerialPort1.DiscardOutBuffer()
-        SerialPort1.DiscardInBuffer()
         If SerialPort1.IsOpen = True Then
+            SerialPort1.WriteLine("z")
+            SerialPort1.DiscardOutBuffer()
+            SerialPort1.DiscardInBuffer()
             SerialPort1.Close()
         End If
     End Sub

@@ -29,6 +29,8 @@ Public Class LinkTests
             Assert.Equal("HE-FM SoftGage", form.Text)
             Assert.Equal("Connecting...", form.RichTextBox1.Text)
             Assert.Equal("Waiting for connection...", form.ToolStripStatusLabel2.Text)
+            form.Close()
+            Assert.True(form.IsDisposed)
         End Using
     End Sub
 
