@@ -197,8 +197,8 @@ Public Class Form1
         If status <> "debug" Then
 
             ' ProgressBar.Value must lie between Minimum and Maximum (0 to 52, or 120 after a pb3
-            ' packet) or the setter throws; the Single is rounded to Integer.
-            ProgressBar1.Value = spessore
+            ' packet), so the reading is held to them; the Single is rounded to Integer.
+            ProgressBar1.Value = Math.Max(ProgressBar1.Minimum, Math.Min(ProgressBar1.Maximum, spessore))
 
         Else
 
