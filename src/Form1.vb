@@ -494,8 +494,8 @@ Public Class Form1
             Dim I2 As Integer
             Dim strLength As Integer
 
-            ' Stops the watchdog ticks while searching; Timer1 is enabled again only after the
-            ' port opens.
+            ' Stops the watchdog ticks while searching; Timer1 is enabled again once the port
+            ' opens or the try fails.
             Timer1.Enabled = False
             Try
 
@@ -611,9 +611,9 @@ Public Class Form1
                 End If
                 Timer1.Enabled = True
             Catch ex As Exception
-                ' Any failure restarts the whole search by calling itself; when that returns, this
-                ' call leaves the loop.
-                connessione(sender, e)
+                ' Any failure leaves the search to the next Timer1 tick, whose watchdog calls this
+                ' again, so the window keeps working between tries.
+                Timer1.Enabled = True
             End Try
 
             Exit While

@@ -63,6 +63,20 @@ Public Class LinkTests
     End Sub
 
     <Fact>
+    Public Sub PortThatCannotOpenIsTriedAgain()
+        Process.Start("ln", "-sfn /dev/pts/unplugged /dev/serial/by-id/" & Gauge.SiliconLink).WaitForExit()
+        Dim plugged As Gauge
+        Using form As New Form1()
+            form.Show()
+            Assert.True(Gauge.Pump(Function() form.ComboBox1.Items.Count > 0))
+            plugged = New Gauge()
+            plugged.Send("header1 1234 567")
+            Assert.True(Connected(form, plugged))
+        End Using
+        plugged.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub SendsWToTheUsbSerialAdapter()
         Using gauge As New Gauge("usb-USB_Serial_Converter_for_the_HE-FM_thickness_gauge_0001-if00-port0"), form As Form1 = Started(gauge, "header1 1234 567")
             Assert.True(Gauge.Pump(Function() gauge.Received.Contains("w")))
