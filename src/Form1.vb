@@ -625,7 +625,9 @@ Public Class Form1
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
-        ' Reference for the Difference line; spessore may already include the offset.
+        ' Reference for the Difference line, taken without the offset as the reading it is
+        ' compared with in Timer1_Tick.
         diff_ini = spessore
+        If offsettitle.ForeColor = Color.Red Then diff_ini = diff_ini - Val(offsettextbox.Text)
     End Sub
 End Class
