@@ -68,7 +68,7 @@ Public Class Form1
         a = spessore - diff_ini
         Dim stopwatch As System.Diagnostics.Stopwatch
 
-        ' The label colour is the offset on/off flag set by Button2_Click, so recolouring
+        ' The label colour is the offset on/off flag set by offsetbutton_Click, so recolouring
         ' offsettitle changes whether the offset is applied. Val gives 0 for empty or non-numeric
         ' text.
         If offsettitle.ForeColor = Color.Red Then
@@ -426,7 +426,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles offsetbutton.Click
+    Private Sub offsetbutton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles offsetbutton.Click
         If offsettitle.ForeColor = Color.LightGreen Then
             offsettitle.ForeColor = Color.Red
             offsetbutton.Text = "Disable"
@@ -439,7 +439,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles storebutton.Click
+    Private Sub storebutton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles storebutton.Click
         ' Incremented before storing, so slot 0 is never written and readings fill slots 1 to
         ' 1000.
         conta = conta + 1
