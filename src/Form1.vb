@@ -16,7 +16,7 @@ Public Class Form1
     Dim carattere1 As String
     Dim carattere2 As Int32
     Dim carattere3 As Int32
-    Dim linksttuscounter As Int32
+    Dim linkstatuscounter As Int32
     Dim status As String
     Dim salvato As Int32
     Dim spessorehighbyte As Int32
@@ -208,8 +208,8 @@ Public Class Form1
 
         ' Counts ticks since the last packet; after more than 100 the ports are searched again.
         ' The first connection also happens this way, since Form1_Load does not call connessione.
-        linksttuscounter = linksttuscounter + 1
-        If linksttuscounter > 100 Then
+        linkstatuscounter = linkstatuscounter + 1
+        If linkstatuscounter > 100 Then
 
             ToolStripStatusLabel2.Text = "Waiting for connection..."
             RichTextBox1.Text = "Connecting..."
@@ -223,7 +223,7 @@ Public Class Form1
     End Sub
     ''' <summary>
     ''' Runs on a serial worker thread, not the UI thread, so it only fills fields; Timer1_Tick
-    ''' reads them and updates the controls. Every recognised packet resets linksttuscounter, the
+    ''' reads them and updates the controls. Every recognised packet resets linkstatuscounter, the
     ''' link watchdog.
     ''' </summary>
     Private Sub SerialPort1_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
@@ -244,7 +244,7 @@ Public Class Form1
                     ' packet.
                     SerialPort1.DiscardInBuffer()
                     status = "ok"
-                    linksttuscounter = 0
+                    linkstatuscounter = 0
 
 
                 Case "header2"
@@ -252,14 +252,14 @@ Public Class Form1
                     carattere3 = SerialPort1.ReadLine
                     SerialPort1.DiscardInBuffer()
                     status = "ok"
-                    linksttuscounter = 0
+                    linkstatuscounter = 0
 
                 Case "header3"
                     carattere2 = SerialPort1.ReadLine
                     carattere3 = SerialPort1.ReadLine
                     SerialPort1.DiscardInBuffer()
                     status = "ok"
-                    linksttuscounter = 0
+                    linkstatuscounter = 0
 
                 Case "headerhefmnpb3"
                     spessorelowbyte = SerialPort1.ReadByte
@@ -271,7 +271,7 @@ Public Class Form1
                     carattere2 = carattere2 * 10
                     carattere3 = 0
                     SerialPort1.DiscardInBuffer()
-                    linksttuscounter = 0
+                    linkstatuscounter = 0
                     status = "ok"
 
                 Case "headerhefmnan1"
@@ -283,7 +283,7 @@ Public Class Form1
                     carattere2 = (spessorehighbyte << 8) + spessorelowbyte
                     carattere3 = (minimohighbyte << 8) + minimolowbyte
                     SerialPort1.DiscardInBuffer()
-                    linksttuscounter = 0
+                    linkstatuscounter = 0
                     status = "ok"
                 Case "headerhefmnan2"
                     spessorelowbyte = SerialPort1.ReadByte
@@ -293,7 +293,7 @@ Public Class Form1
                     carattere2 = (spessorehighbyte << 8) + spessorelowbyte
                     carattere3 = (minimohighbyte << 8) + minimolowbyte
                     SerialPort1.DiscardInBuffer()
-                    linksttuscounter = 0
+                    linkstatuscounter = 0
                     status = "ok"
                 Case "headerhefmnan3"
                     spessorelowbyte = SerialPort1.ReadByte
@@ -303,7 +303,7 @@ Public Class Form1
                     carattere2 = (spessorehighbyte << 8) + spessorelowbyte
                     carattere3 = (minimohighbyte << 8) + minimolowbyte
                     SerialPort1.DiscardInBuffer()
-                    linksttuscounter = 0
+                    linkstatuscounter = 0
                     status = "ok"
                 Case "debugxnano"
                     pack5 = SerialPort1.ReadByte
@@ -315,14 +315,14 @@ Public Class Form1
                     pack3 = SerialPort1.ReadByte
                     pack4 = SerialPort1.ReadByte
                     SerialPort1.DiscardInBuffer()
-                    linksttuscounter = 0
+                    linkstatuscounter = 0
                     status = "debug"
 
                 ' The trailing space is part of the match; the device line must carry it.
                 Case "outofrange "
 
                     SerialPort1.DiscardInBuffer()
-                    linksttuscounter = 0
+                    linkstatuscounter = 0
                     status = "outofrange"
 
                 Case Else
