@@ -54,7 +54,6 @@ Public Class Form1
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
-        Dim brada As String = SerialPort1.PortName
         spessore = carattere2
         spessoreminimo = carattere3
         ' Raw values are in hundredths and are truncated to tenths, e.g. 1234 becomes
@@ -66,7 +65,6 @@ Public Class Form1
         Dim a As Single
         ' Taken before the offset is added, so the Difference line uses the unshifted reading.
         a = spessore - diff_ini
-        Dim stopwatch As System.Diagnostics.Stopwatch
 
         ' The label colour is the offset on/off flag set by offsetbutton_Click, so recolouring
         ' offsettitle changes whether the offset is applied. Val gives 0 for empty or non-numeric
@@ -91,9 +89,7 @@ Public Class Form1
                 status = ""
                 ' Blocks the UI thread for 300 ms so the message stays visible; status is cleared
                 ' so it shows once per packet.
-                stopwatch = System.Diagnostics.Stopwatch.StartNew()
                 System.Threading.Thread.Sleep(300)
-                stopwatch.Stop()
             Case "ok"
 
 
@@ -589,10 +585,7 @@ Public Class Form1
                 Dim porta As String = Mid(controllo, I1 + 1, I2 - I1 - 1)
                 If SerialPort1.IsOpen Then
                     SerialPort1.DiscardInBuffer()
-                    Dim stopwatch As Stopwatch
-                    stopwatch = System.Diagnostics.Stopwatch.StartNew()
                     System.Threading.Thread.Sleep(2)
-                    stopwatch.Stop()
                     SerialPort1.Close()
 
 
