@@ -62,9 +62,9 @@ Public Class Form1
         spessoreminimo = Int(spessoreminimo / 10) / 10
         Dim debug As Int32
         debug = (pack8 << 24) + (pack7 << 16) + (pack6 << 8) + pack5
-        Dim a As Single
+        Dim difference As Single
         ' Taken before the offset is added, so the Difference line uses the unshifted reading.
-        a = spessore - diff_ini
+        difference = spessore - diff_ini
 
         ' The label colour is the offset on/off flag set by offsetbutton_Click, so recolouring
         ' offsettitle changes whether the offset is applied. Val gives 0 for empty or non-numeric
@@ -113,7 +113,7 @@ Public Class Form1
 
                 If carattere1 = "headerhefmnan3" Then
 
-                    RichTextBox1.Text = "Thickness= " + Format(spessore, "#0.0") + "    ( " + Format(spessoreminimo, "#0.0") + ")" & vbNewLine & "Difference= " + Format(a, "#0.0")
+                    RichTextBox1.Text = "Thickness= " + Format(spessore, "#0.0") + "    ( " + Format(spessoreminimo, "#0.0") + ")" & vbNewLine & "Difference= " + Format(difference, "#0.0")
                     Button3.Show()
                     holeenable.Show()
                     holesound.Show()
@@ -130,7 +130,7 @@ Public Class Form1
 
                     ' Once set, nothing in this form restores the designer value of 52.
                     ProgressBar1.Maximum = 120
-                    RichTextBox1.Text = "Thickness= " + Format(spessore, "#0.0") + "    ( " + Format(spessoreminimo, "#0.0") + ")" & vbNewLine & "Difference= " + Format(a, "#0.0")
+                    RichTextBox1.Text = "Thickness= " + Format(spessore, "#0.0") + "    ( " + Format(spessoreminimo, "#0.0") + ")" & vbNewLine & "Difference= " + Format(difference, "#0.0")
                     Button3.Show()
                     holeenable.Show()
                     holesound.Show()
@@ -146,7 +146,7 @@ Public Class Form1
                 End If
                 If carattere1 = "header3" Then
 
-                    RichTextBox1.Text = "Thickness= " + Format(spessore, "#0.0") + "    ( " + Format(spessoreminimo, "#0.0") + ")" & vbNewLine & "Difference= " + Format(a, "#0.0")
+                    RichTextBox1.Text = "Thickness= " + Format(spessore, "#0.0") + "    ( " + Format(spessoreminimo, "#0.0") + ")" & vbNewLine & "Difference= " + Format(difference, "#0.0")
                     Button3.Show()
                     holeenable.Show()
                     holesound.Show()
@@ -338,12 +338,12 @@ Public Class Form1
     End Sub
 
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
-        Dim S As Single
-        Dim T As Single
-        T = (Val(TextBox2.Text))
-        S = (Val(TextBox1.Text))
+        Dim maximum As Single
+        Dim minimum As Single
+        minimum = Val(TextBox2.Text)
+        maximum = Val(TextBox1.Text)
         ' TextBox2 holds the minimum and TextBox1 the maximum; Val turns empty text into 0.
-        If spessore < T Or spessore > S Then
+        If spessore < minimum Or spessore > maximum Then
             ProgressBar1.ForeColor = Color.Red
 
             ' beeper is shared with the hole seeker; whichever timer ticks last starts or stops
@@ -403,12 +403,12 @@ Public Class Form1
     End Sub
 
     Private Sub holetimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles holetimer.Tick
-        Dim S As Single
+        Dim threshold As Single
 
-        S = (Val(threshtext.Text))
-        If spessore < S Then
+        threshold = Val(threshtext.Text)
+        If spessore < threshold Then
             ' Shown as a negative depth below the threshold, e.g. 8.5 against 10 gives -1.5.
-            holetext.Text = Format((spessore - S), "#0.0")
+            holetext.Text = Format(spessore - threshold, "#0.0")
             beeper.Start()
         Else
             holetext.Text = 0
